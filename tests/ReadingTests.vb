@@ -20,6 +20,9 @@ Public Class ReadingTests
             form.btnRead.PerformClick()
             Assert.Equal("No answer from address 3", form.lblStatus.Text)
             Assert.Empty(form.lstResult.Items)
+            mbus.port_name = link & "-missing"
+            form.btnRead.PerformClick()
+            Assert.StartsWith("Cannot open port: ", form.lblStatus.Text)
         Finally
             meters.Kill()
         End Try
