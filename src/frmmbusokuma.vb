@@ -98,8 +98,8 @@ Public Class frmmbusokuma
         ' Data bytes for the low 4 bits of the DIF; BCD for 9, A, B, C and E.
         Dim sizes() As Integer = {0, 1, 2, 3, 4, 4, 6, 8, 0, 1, 2, 3, 4, 0, 6, 0}
         Do While i <= last
-            Dim dif As Integer = f(i)
-            If (dif And 15) = 15 OrElse (dif And 15) = 8 OrElse (dif And 15) = 13 Then Exit Do
+            Dim code As Integer = f(i) And 15
+            If code = 15 OrElse code = 8 OrElse code = 13 Then Exit Do
             Do While (f(i) And &H80) <> 0 AndAlso i < last
                 i += 1
             Loop
@@ -108,13 +108,13 @@ Public Class frmmbusokuma
             Do While (f(i - 1) And &H80) <> 0 AndAlso i <= last
                 i += 1
             Loop
-            Dim size As Integer = sizes(dif And 15)
+            Dim size As Integer = sizes(code)
             If i + size - 1 > last Then Return Nothing
             Dim value As Decimal
-            If (dif And 15) = 5 Then
+            If code = 5 Then
                 value = CDec(BitConverter.ToSingle(f, i))
             Else
-                value = number(f, i, size, (dif And 8) <> 0)
+                value = number(f, i, size, (code And 8) <> 0)
             End If
             i += size
             Dim name As String = "VIF " & vif.ToString("X2")
