@@ -99,13 +99,13 @@ Public Class MDIParent1
         Else
             Try
                 ' A missing file is created with the default brand name. If the write fails, the
-                ' method returns here, so init_language and Timer1 never run.
+                ' default brand is used for this run and the start goes on.
                 Dim objWriter As System.IO.StreamWriter = My.Computer.FileSystem.OpenTextFileWriter(strDeviceFilePath, True)
                 objWriter.WriteLine("EVVORIA")
                 objWriter.Close()
                 mbus.customer_type = "EVVORIA"
             Catch ex As Exception
-                Exit Sub
+                mbus.customer_type = "EVVORIA"
             End Try
         End If
 

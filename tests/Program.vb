@@ -16,7 +16,11 @@ Module Program
             IO.File.Delete(AppFile(pair.Item1))
             If pair.Item2 IsNot Nothing Then IO.File.WriteAllText(AppFile(pair.Item1), pair.Item2)
         Next
-        mbus.language = 0 : mbus.port_name = "COM1" : mbus.baud_rate = 2400 : mbus.update_address = ""
+        Return ShowMain()
+    End Function
+
+    Public Function ShowMain() As MDIParent1
+        mbus.customer_type = "" : mbus.language = 0 : mbus.port_name = "COM1" : mbus.baud_rate = 2400 : mbus.update_address = ""
         MBUSOkuma.My.MyProject.Forms.MDIParent1 = Nothing
         Dim main As MDIParent1 = MBUSOkuma.My.MyProject.Forms.MDIParent1
         main.Show()

@@ -11,6 +11,19 @@ Public Class StartTests
     End Sub
 
     <Fact>
+    Public Sub BrandFileThatCannotBeWrittenStillGivesEvvoriaAndTheMenu()
+        IO.File.Delete(AppFile("tmocu.dll")) : IO.File.Delete(AppFile("mbusokuma.ini"))
+        IO.Directory.CreateDirectory(AppFile("tmocu.dll"))  ' a folder in its place: the write fails, even for root
+        Try
+            Dim main = ShowMain()
+            Assert.True(main.MenuStrip.Enabled)
+            Assert.Equal("EVVORIA MBUS OKUMA Versiyon " & Version, main.Text)
+        Finally
+            IO.Directory.Delete(AppFile("tmocu.dll"))
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub LastBrandLineAndEnglishSettingSetTitleMenusAndPicture()
         Dim main = StartMain("EVVORIA" & vbLf & "EVDALIX" & vbLf, "language=1")
         Assert.Equal("EVDALIX MBUS READER Version " & Version, main.Text)
